@@ -1041,7 +1041,7 @@ Public Class Lateral_FDC1
 
             ' An entry of −9.9 in fdcDischarge sets modifiedArranged at the same index to −9.9,
             ' after the cap above.
-            If Displayflow.fdcDischarge(i) = -9.9 Then
+            If Displayflow.fdcDischarge(i) = -9.9F Then
                 modifiedArranged(i) = -9.9
             End If
 
