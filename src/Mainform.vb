@@ -37,9 +37,6 @@ Public Class Mainform
         Addlayer_shapefile(utility.CombinePath(path, "Layers\Basins\Mahakali\MaKali_subbasins.WGS 84.shp"))
         Addlayer_shapefile(utility.CombinePath(path, "Layers\River\Mahakali\MaKali_River2.WGS 84.shp"))
         Addlayer_shapefile(utility.CombinePath(path, "Layers\River\Karnali_Mohana\riverKarM4fm30mDemlatlong.shp"))
-        For handle As Integer = 1 To 4
-            LayerVisible(handle, True)
-        Next
         Shapefile_LineColor(1, 200, 200, 200)
         Shapefile_LineColor(2, 200, 200, 200)
         AxMap_mainform.set_ShapeLayerFillColor(1, basin_color)
