@@ -17,8 +17,28 @@ Friend Module TestSupport
         End Get
     End Property
 
+    <Runtime.InteropServices.DllImport("libX11")>
+    Private Function XOpenDisplay(ByVal name As IntPtr) As IntPtr
+    End Function
+
+    Private display As IntPtr
+
+    ''' <summary>
+    ''' Waits up to ten seconds for the X display, which Xvfb may refuse for a moment, and keeps one
+    ''' connection open so that Xvfb does not reset between tests. Windows Forms fails for good once
+    ''' its first connection fails.
+    ''' </summary>
+    Private Sub WaitForDisplay()
+        For tries As Integer = 1 To 50
+            If display = IntPtr.Zero Then display = XOpenDisplay(IntPtr.Zero)
+            If display <> IntPtr.Zero Then Exit Sub
+            Thread.Sleep(200)
+        Next
+    End Sub
+
     ''' <summary>Runs test on a new STA thread and disposes the forms it left open.</summary>
     Friend Sub OnUiThread(ByVal test As Action)
+        WaitForDisplay()
         Dim failure As Exception = Nothing
         Dim ui As New Thread(Sub()
                                  Try
