@@ -1038,9 +1038,11 @@ Public Class Lateral_FDC1
                 modifiedArranged(modifiedPoints(i)) = Mainform.DischargeSingle(modifiedPoints(i))
 
             End If
+        Next
 
-            ' An entry of −9.9 in fdcDischarge sets modifiedArranged at the same index to −9.9,
-            ' after the cap above.
+        ' Every month whose fdcDischarge is −9.9 gets −9.9 in modifiedArranged too, after the
+        ' cap above.
+        For i As Integer = 0 To Mainform.noMonths - 1
             If Displayflow.fdcDischarge(i) = -9.9F Then
                 modifiedArranged(i) = -9.9
             End If

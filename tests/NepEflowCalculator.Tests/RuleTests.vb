@@ -6,7 +6,7 @@ Public Class RuleTests
     End Function
 
     <Fact>
-    Public Sub MissingMonths_LeaveTheirYearOutOfMarAndTheirMonthOutOfItsAverage()
+    Public Sub MissingMonths_LeaveTheirYearOutOfMarAndTheirMonthOutOfItsAverageAndStayMissingInTheEnvironmentalSeries()
         OnUiThread(Sub()
                        ' April missing in the first year: only the second year, 622.08 MCM, counts.
                        Forms.Mainform.Import_Data(FlowFile("01/2000", Months(10, 3).Concat(Months(20, -1))))
@@ -24,6 +24,12 @@ Public Class RuleTests
                        Assert.True(Single.IsNaN(flow.monthlyAvgDis(3)))
                        Assert.Equal("Statistics cannot be presented due to missing data", flow.LabelStatistics.Text)
                        Assert.False(flow.CalculateEFRToolStripMenuItem.Enabled)
+
+                       ' The last month missing: the environmental series keeps -9.9 there too.
+                       Forms.Mainform.Import_Data(FlowFile("01/2000", Months(10, -1).Concat(Months(20, 11))))
+                       Forms.Displayflow.CalculateEFRToolStripMenuItem.PerformClick()
+                       Forms.Lateral_FDC1.Modified_Ts(4)
+                       Assert.Equal(-9.9F, Forms.Lateral_FDC1.modifiedArranged(23))
                    End Sub)
     End Sub
 
