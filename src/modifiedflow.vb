@@ -326,6 +326,12 @@ Public Class modifiedFlow
         About.Show()
     End Sub
 
+    ' ZedGraph draws the drag-zoom rectangle through Windows GDI, which Mono lacks. Taking the moves
+    ' of a left drag skips only that rectangle: the zoom itself is made on mouse-up.
+    Private Function ZedGraph_modifiedFlow_MouseMoveEvent(ByVal sender As ZedGraphControl, ByVal e As MouseEventArgs) As Boolean Handles ZedGraph_modifiedFlow.MouseMoveEvent
+        Return e.Button = MouseButtons.Left
+    End Function
+
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
         ' This undoes one zoom step for the pane. ZoomOutAll below returns straight to the full
         ' extent.

@@ -1,4 +1,5 @@
 Imports System.Globalization
+Imports System.Reflection
 
 ''' <summary>One test for each job of the program, through its forms as the program joins them.</summary>
 Public Class JobTests
@@ -12,6 +13,7 @@ Public Class JobTests
         Forms.Mainform.Show()
         Forms.Mainform.dboption = 2
         Forms.Mainform.Import_Data(flowFile)
+        PaintNow(Forms.Displayflow)
         Forms.Displayflow.CalculateEFRToolStripMenuItem.PerformClick()
         Return Forms.Lateral_FDC1
     End Function
@@ -139,7 +141,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub DisplayTimeSeries_ChartsBothSeriesWithTheEnvironmentalNeverAboveTheNatural()
+    Public Sub DisplayTimeSeries_ChartsBothSeriesWithTheEnvironmentalNeverAboveTheNaturalAndZoomsOnALeftDrag()
         OnUiThread(Sub()
                        Dim classes = ClassScreen(SampleFile("SWAT_Karnali_1.txt"))
                        classes.RadioButtonC.Checked = True
@@ -151,7 +153,16 @@ Public Class JobTests
                            Assert.True(classes.modifiedArranged(m) <= Forms.Mainform.DischargeSingle(m), "month " & m)
                        Next
                        Assert.True(classes.modifiedArranged(0) > 0)
+
+                       ' A left drag down the middle of the chart, as the status bar tells.
+                       PaintNow(Forms.modifiedFlow)
+                       Dim area = chart.Chart.Rect
+                       For Each [step] In {Tuple.Create("OnMouseDown", 0.25F), Tuple.Create("OnMouseMove", 0.5F), Tuple.Create("OnMouseUp", 0.75F)}
+                           GetType(Control).GetMethod([step].Item1, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.modifiedFlow.ZedGraph_modifiedFlow, {New MouseEventArgs(MouseButtons.Left, 1, CInt(area.Left + area.Width * [step].Item2), CInt(area.Top + area.Height * [step].Item2), 0)})
+                       Next
+                       Assert.InRange(chart.XAxis.Scale.Max - chart.XAxis.Scale.Min, 1, 90)
                        Forms.modifiedFlow.ToolStripButton2.PerformClick()
+                       Assert.Equal(119.0, chart.XAxis.Scale.Max - chart.XAxis.Scale.Min)
                    End Sub)
     End Sub
 
