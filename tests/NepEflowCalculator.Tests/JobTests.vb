@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Reflection
 
 ''' <summary>One test for each job of the program, through its forms as the program joins them.</summary>
 Public Class JobTests
@@ -158,7 +157,7 @@ Public Class JobTests
                        PaintNow(Forms.modifiedFlow)
                        Dim area = chart.Chart.Rect
                        For Each [step] In {Tuple.Create("OnMouseDown", 0.25F), Tuple.Create("OnMouseMove", 0.5F), Tuple.Create("OnMouseUp", 0.75F)}
-                           GetType(Control).GetMethod([step].Item1, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.modifiedFlow.ZedGraph_modifiedFlow, {New MouseEventArgs(MouseButtons.Left, 1, CInt(area.Left + area.Width * [step].Item2), CInt(area.Top + area.Height * [step].Item2), 0)})
+                           SendLeftMouse(Forms.modifiedFlow.ZedGraph_modifiedFlow, [step].Item1, CInt(area.Left + area.Width * [step].Item2), CInt(area.Top + area.Height * [step].Item2))
                        Next
                        Assert.InRange(chart.XAxis.Scale.Max - chart.XAxis.Scale.Min, 1, 90)
                        Forms.modifiedFlow.ToolStripButton2.PerformClick()

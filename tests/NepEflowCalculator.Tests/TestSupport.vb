@@ -84,7 +84,12 @@ Friend Module TestSupport
     Friend Sub ClickMap(ByVal quartersRight As Integer, ByVal quartersUp As Integer)
         Dim map As Control = Forms.Mainform.AxMap_mainform
         Dim quarter As Integer = map.Height \ 4
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(map, {New MouseEventArgs(MouseButtons.Left, 1, map.Width \ 2 + quartersRight * quarter, map.Height \ 2 - quartersUp * quarter, 0)})
+        SendLeftMouse(map, "OnMouseDown", map.Width \ 2 + quartersRight * quarter, map.Height \ 2 - quartersUp * quarter)
+    End Sub
+
+    ''' <summary>Hands a left-button mouse event to a control's own handler, such as OnMouseDown.</summary>
+    Friend Sub SendLeftMouse(ByVal target As Control, ByVal handler As String, ByVal x As Integer, ByVal y As Integer)
+        GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
     End Sub
 
     ''' <summary>Repaints the form and its panels now.</summary>
