@@ -1504,9 +1504,9 @@ Public Class Displayflow
 
     Private Sub PanelFDCContainer_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelFDCContainer.Resize
 
-        ' PanelFDC follows the container when the container is wider. Otherwise it goes back to
-        ' 478 pixels and scrolls inside PanelFDCFake.
-        If PanelFDC.Width < PanelFDCContainer.Width Then
+        ' PanelFDC follows the container when the container is wider than the design width
+        ' panelfdcwidth. Otherwise it goes back to 478 pixels and scrolls inside PanelFDCFake.
+        If panelfdcwidth < PanelFDCContainer.Width Then
             PanelFDC.Width = PanelFDCContainer.Width
             factorfdc = (PanelFDCContainer.Width - 100) / 16
         Else
@@ -1538,6 +1538,9 @@ Public Class Displayflow
             Mainform.ToolStripStatusLabelMain.Text = "Zoom on the area or click on a point to extract flow data for analysis. Progressive zooming will show rivers, basin boundaries and data stations (red)."
 
         Else
+            ' Closing this form has already added its own layers, so the map is cleared first and
+            ' the four layers below take handles 1 to 4.
+            Mainform.AxMap_mainform.RemoveAllLayers()
             Mainform.Addlayer_shapefile(utility.CombinePath(Mainform.path, "Layers\Basins\Karnali_Mohana\KarMo_Subbasins_2.WGS 84.shp"))
             Mainform.LayerVisible(1, True)
             Mainform.Shapefile_LineColor(1, 200, 200, 200)

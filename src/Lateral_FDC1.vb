@@ -1275,6 +1275,8 @@ Public Class Lateral_FDC1
 
             Mainform.ToolStripStatusLabelMain.Text = "Zoom on the area or click on a point to extract flow data for analysis. Progressive zooming will show rivers, basin boundaries and data stations (red)."
         Else
+            ' Closing Displayflow has already added its own layers, so the map is cleared first.
+            Mainform.AxMap_mainform.RemoveAllLayers()
             Mainform.Addlayer_shapefile(obj_Utilities1.CombinePath(Mainform.path, "Layers\Basins\Karnali_Mohana\KarMo_Subbasins_2.WGS 84.shp"))
             ' The layer indices 1 to 4 below pair, in order, with the four Addlayer_shapefile
             ' calls.

@@ -9,8 +9,12 @@ Public Class NodataMessage
         ' Center of the screen
         CenterToScreen()
         Me.ResizeRedraw = True
-        ' The main form stays disabled while this message shows; its OK button re-enables it.
+        ' The main form stays disabled while this message shows; closing it re-enables it.
         Mainform.Enabled = False
+    End Sub
+
+    Private Sub NodataMessage_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        Mainform.Enabled = True
     End Sub
 
 End Class

@@ -88,19 +88,21 @@ Public Class modifiedFlow
         Dim mygraphic As System.Drawing.Graphics
         mygraphic = Me.ZedGraph_modifiedFlow.CreateGraphics
         myPanemo.YAxis.Scale.PickScale(myPanemo, mygraphic, 0.75)
+        mygraphic.Dispose()
         'set y axis label font settings 
         myPanemo.YAxis.Scale.FontSpec.Family = "tahoma"
         myPanemo.YAxis.Scale.FontSpec.Size = 9
 
         'set settings for x axis
         With myPanemo.XAxis.Scale
-            .Min = 0
-            ' X values are month indexes. A MajorStep of 12 puts one major tic per year, so 120
-            ' months give 10 yearly gridlines.
-            .Max = Mainform.noMonths - 1
+            ' The text axis set below plots month i at position i + 1, so the axis runs from 1 to
+            ' noMonths. A MajorStep of 12 puts one major tic per year, so 120 months give 10
+            ' yearly gridlines, the first on the first month.
+            .Min = 1
+            .Max = Mainform.noMonths
             .MajorStep = 12
             .MinorStep = 1
-            .BaseTic = 0
+            .BaseTic = 1
         End With
         Dim sc As ZedGraph.Scale
 
@@ -272,6 +274,8 @@ Public Class modifiedFlow
         If Mainform.dboption = 1 Then
             Mainform.ToolStripStatusLabelMain.Text = "Zoom on the area or click on a point to extract flow data for analysis. Progressive zooming will show rivers, basin boundaries and data stations (red)."
         Else
+            ' Closing Displayflow has already added its own layers, so the map is cleared first.
+            Mainform.AxMap_mainform.RemoveAllLayers()
             Mainform.Addlayer_shapefile(pathconstruct.CombinePath(Mainform.path, "Layers\Basins\Karnali_Mohana\KarMo_Subbasins_2.WGS 84.shp"))
             ' Handles 1 to 4 below must match the order in which these four shapefiles are added.
             Mainform.LayerVisible(1, True)

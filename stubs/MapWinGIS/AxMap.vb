@@ -42,6 +42,11 @@ Namespace AxMapWinGIS
             Return layers.Count
         End Function
 
+        ''' <summary>The next layer added takes handle 1 again.</summary>
+        Public Sub RemoveAllLayers()
+            layers.Clear()
+        End Sub
+
         Public Function get_Shapefile(ByVal LayerHandle As Integer) As MapWinGIS.Shapefile
             Return layers(LayerHandle - 1).Shapefile
         End Function

@@ -152,6 +152,8 @@ Public Class JobTests
                            Assert.True(classes.modifiedArranged(m) <= Forms.Mainform.DischargeSingle(m), "month " & m)
                        Next
                        Assert.True(classes.modifiedArranged(0) > 0)
+                       ' The text axis plots the months at 1 to 120: the last one lies on the axis too.
+                       Assert.InRange(CDbl(chart.CurveList(0).Points.Count), chart.XAxis.Scale.Min, chart.XAxis.Scale.Max)
 
                        ' A left drag down the middle of the chart, as the status bar tells.
                        PaintNow(Forms.modifiedFlow)
@@ -203,6 +205,8 @@ Public Class JobTests
                        Assert.True(Forms.Mainform.Visible)
                        Assert.False(Forms.Mainform.button_select.Enabled)
                        Assert.Equal("Select a Data Source Option from Data Menu", Forms.Mainform.ToolStripStatusLabelMain.Text)
+                       ' The map holds its four layers once, not a second set beside them.
+                       Assert.Throws(Of ArgumentOutOfRangeException)(Function() Forms.Mainform.AxMap_mainform.get_Shapefile(5))
                    End Sub)
     End Sub
 

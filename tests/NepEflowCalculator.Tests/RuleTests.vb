@@ -90,6 +90,9 @@ Public Class RuleTests
                        Assert.False(main.SWAT Or main.WEAP)
                        Assert.True(Forms.NodataMessage.Visible)
                        Assert.False(Forms.ModelSelect.Visible)
+                       ' Closed another way than by OK, as by its title bar.
+                       Forms.NodataMessage.Close()
+                       Assert.True(main.Enabled)
                    End Sub)
     End Sub
 
