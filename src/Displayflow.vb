@@ -190,7 +190,7 @@ Public Class Displayflow
             PanelFDC.Dock = DockStyle.Fill
             factorfdc = (PanelFDCContainer.Width - 100) / 16
         Else
-            PanelFDC.Width = 478
+            PanelFDC.Width = panelfdcwidth
             factorfdc = 23.625
         End If
     End Sub
@@ -1411,8 +1411,8 @@ Public Class Displayflow
 
             'bringing tools enable
             Mainform.AxMap_mainform.ZoomToMaxExtents()
-            Mainform.AxMap_mainform.MapCursor = 6
-            Mainform.AxMap_mainform.CursorMode = 4
+            Mainform.AxMap_mainform.MapCursor = MapWinGIS.tkCursor.crsrNo
+            Mainform.AxMap_mainform.CursorMode = MapWinGIS.tkCursorMode.cmNone
             Mainform.AxMap_mainform.SendMouseDown = False
             Mainform.AxMap_mainform.SendMouseMove = False
 
@@ -1562,8 +1562,8 @@ Public Class Displayflow
 
 
             'bringing tools enable
-            Mainform.AxMap_mainform.MapCursor = 6
-            Mainform.AxMap_mainform.CursorMode = 4
+            Mainform.AxMap_mainform.MapCursor = MapWinGIS.tkCursor.crsrNo
+            Mainform.AxMap_mainform.CursorMode = MapWinGIS.tkCursorMode.cmNone
             Mainform.AxMap_mainform.SendMouseDown = False
             Mainform.AxMap_mainform.SendMouseMove = False
 

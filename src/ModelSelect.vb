@@ -51,7 +51,7 @@ Public Class ModelSelect
         Lateral_FDC1.Close()
         modifiedFlow.Close()
         Mainform.Show()
-        Mainform.AxMap_mainform.MapCursor = 0
+        Mainform.AxMap_mainform.MapCursor = MapWinGIS.tkCursor.crsrMapDefault
         Mainform.ToolStripStatusLabelMain.Text = "Zoom on the area or click on a point to extract flow data for analysis. Progressive zooming will show rivers, basin boundaries and data stations (red)."
     End Sub
 
