@@ -657,7 +657,7 @@ Public Class Displayflow
             i = Math.Round((mousep.X - 75) / factormonths, 0)
 
             Dim valueAtX As Single
-            valueAtX = CSng(Mainform.DischargeSingle(i))
+            valueAtX = Mainform.DischargeSingle(i)
             Dim xAxisAtX As String
             ' Mainform.month entries are read as yyyy followed by MM in the first six characters.
             xAxisAtX = Mainform.month(i).Substring(0, 4) & "." & Mainform.month(i).Substring(4, 2)
@@ -816,7 +816,7 @@ Public Class Displayflow
         ' Ticks run from 0 to chartRange in noIntervals steps. A chartMax below 1 uses eight
         ' decimals, and a chartMax of exactly 1 falls through to whole numbers.
         For i = 0 To noIntervals
-            Dim rectan_Ylabels As New Rectangle(CSng(-55), CSng(((0 - i) * noPixels - 6)), 45, 10)
+            Dim rectan_Ylabels As New Rectangle(-55, (0 - i) * noPixels - 6, 45, 10)
             ylabelvalue = (chartRange / (noIntervals)) * i + 0
             Dim y_labels As String
             If chartMax < 1 Then
@@ -842,11 +842,11 @@ Public Class Displayflow
             ' 80 gives bar 0 and x 81 gives bar 1, because AwayFromZero rounds 1.5 up.
             i = CInt(Math.Round((mousep_annual.X - 75 + (0.5 * factorAn)) / factorAn, 0, MidpointRounding.AwayFromZero) - 1)
             Dim valueAtX As Single
-            valueAtX = CSng(DisAnnual(i))
+            valueAtX = DisAnnual(i)
             ' Missing years always show as -9.9 rather than the scaled negative total.
             If (valueAtX < 0) Then valueAtX = -9.9
             Dim xAxisAtX As String
-            xAxisAtX = Mainform.month(CInt(12 * i)).Substring(0, 4)
+            xAxisAtX = Mainform.month(12 * i).Substring(0, 4)
 
             If (valueAtX < 0.00001) Then
                 strHover = valueAtX.ToString("f6")
@@ -943,7 +943,7 @@ Public Class Displayflow
             If Mainform.noYears <= 15 Then
                 For j = 0 To Mainform.noYears - 1 Step 2
                     Dim rectan_year As New Rectangle((j * factorAn + (factorAn / 2) - 10), 8, 40, 10)
-                    xAxis = Mainform.month(CInt(12 * j)).Substring(0, 4)
+                    xAxis = Mainform.month(12 * j).Substring(0, 4)
 
                     e.Graphics.DrawString(xAxis, font_year, Brushes.Black, rectan_year, format_year)
                     e.Graphics.DrawLine(gray_pen, (j * factorAn + factorAn / 2), 0, (j * factorAn + factorAn / 2), 2)
@@ -951,7 +951,7 @@ Public Class Displayflow
             Else
                 For j = 0 To Mainform.noYears - 1 Step 4
                     Dim rectan_year As New Rectangle((j * factorAn + (factorAn / 2) - 10), 8, 40, 10)
-                    xAxis = Mainform.month(CInt(12 * j)).Substring(0, 4)
+                    xAxis = Mainform.month(12 * j).Substring(0, 4)
 
                     e.Graphics.DrawString(xAxis, font_year, Brushes.Black, rectan_year, format_year)
                     e.Graphics.DrawLine(gray_pen, (j * factorAn + factorAn / 2), 0, (j * factorAn + factorAn / 2), 2)
@@ -1045,14 +1045,14 @@ Public Class Displayflow
             For i = 0 To 11
                 monthlyAvgindex(i) = i
 
-                monthlymaxValue(i).X = System.Convert.ToSingle(monthlyAvgindex(i) * 16) + 7.5
+                monthlymaxValue(i).X = monthlyAvgindex(i) * 16 + 7.5
                 monthlymaxValue(i).Y = minYear(i) * (-107 / chartRange)
-                monthlyminValue(i).X = System.Convert.ToSingle(monthlyAvgindex(i) * 16) + 7.5
+                monthlyminValue(i).X = monthlyAvgindex(i) * 16 + 7.5
                 monthlyminValue(i).Y = maxYear(i) * (-107 / chartRange)
                 If monthlyminValue(i).Y < -107 Then
                     monthlyminValue(i).Y = -107
                 End If
-                monthlychartvalues(i).X = System.Convert.ToSingle(monthlyAvgindex(i) * 16)
+                monthlychartvalues(i).X = monthlyAvgindex(i) * 16
                 monthlychartvalues(i).Y = monthlyAvgDis(i) * (-107 / chartRange)
             Next
 
@@ -1147,7 +1147,7 @@ Public Class Displayflow
             Dim valueAtX As Single
             ' seventeenDis holds log10 volumes, so the tooltip shows 10^value in MCM. Example: 2.3
             ' shows as about 199.5.
-            valueAtX = CSng(10 ^ (seventeenDis(i)))
+            valueAtX = 10 ^ seventeenDis(i)
 
             Dim xAxisAtX As String
             xAxisAtX = CStr((seventeenPer(i)))
@@ -1284,10 +1284,10 @@ Public Class Displayflow
                 format_textfdcbase.Alignment = StringAlignment.Near
                 format_textfdcbase.LineAlignment = StringAlignment.Center
                 For i = 0 To 16
-                    Dim rectan_Xlabelsfdc As New Rectangle(CInt(i * factorfdc - 7), 5, 40, 10)
+                    Dim rectan_Xlabelsfdc As New Rectangle(i * factorfdc - 7, 5, 40, 10)
                     xlabels_fdc = CStr(seventeenPer(i))
                     e.Graphics.DrawString(xlabels_fdc, font_xLabelsfdc, Brushes.Black, rectan_Xlabelsfdc, format_textfdcbase)
-                    e.Graphics.DrawLine(gray_penfdc, CSng(i * factorfdc), 0, CSng(i * factorfdc), 2)
+                    e.Graphics.DrawLine(gray_penfdc, i * factorfdc, 0, i * factorfdc, 2)
                 Next
                 'chartcaption at the centre of client
                 LabelFDCXbase.Location = New Point((PanelFDCContainer.ClientSize.Width / 2) - 5, PanelFDCContainer.ClientSize.Height - 20)
@@ -1397,13 +1397,12 @@ Public Class Displayflow
             Mainform.Addlayer_shapefile(Mainform.path & "GangaLayers\Countries\CtrsDec28.shp")
             Mainform.LayerVisible(1, True)
             Mainform.Shapefile_LineColor(1, 63, 63, 63)
-            ' RGB returns an Integer, which is widened before it is stored as the UInteger colour.
-            Dim colorvalue As UInteger = System.Convert.ToUInt64(RGB(192, 192, 192))
+            Dim colorvalue As UInteger = RGB(192, 192, 192)
             Mainform.AxMap_mainform.set_ShapeLayerFillColor(1, colorvalue)
             Mainform.Addlayer_shapefile(Mainform.path & "GangaLayers\GangaBasin\GangBasin.shp")
             Mainform.LayerVisible(2, True)
             Mainform.Shapefile_LineColor(2, 0, 0, 0)
-            Dim colorvalue1 As UInteger = System.Convert.ToUInt64(RGB(200, 200, 200))
+            Dim colorvalue1 As UInteger = RGB(200, 200, 200)
             Mainform.AxMap_mainform.set_ShapeLayerFillColor(2, colorvalue1)
             Mainform.Addlayer_shapefile(Mainform.path & "GangaLayers\GangaStreams\NewRivProj.shp")
             Mainform.LayerVisible(3, True)
@@ -1452,8 +1451,8 @@ Public Class Displayflow
     ''' </summary>
     Private Sub PanelTSContainer_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles PanelTSContainer.Scroll
         'stay centred time series label and y axis description
-        Dim hsp As Double = CDbl(PanelTSContainer.HorizontalScroll.Value) / CDbl((PanelTSContainer.HorizontalScroll.Maximum - PanelTSContainer.HorizontalScroll.Minimum)) * (factorts * Mainform.noYears + 100) + 3
-        Dim hsp1 As Double = CDbl(PanelTSContainer.HorizontalScroll.Value) / CDbl((PanelTSContainer.HorizontalScroll.Maximum - PanelTSContainer.HorizontalScroll.Minimum)) * (factorts * Mainform.noYears + 100)
+        Dim hsp As Double = PanelTSContainer.HorizontalScroll.Value / (PanelTSContainer.HorizontalScroll.Maximum - PanelTSContainer.HorizontalScroll.Minimum) * (factorts * Mainform.noYears + 100) + 3
+        Dim hsp1 As Double = PanelTSContainer.HorizontalScroll.Value / (PanelTSContainer.HorizontalScroll.Maximum - PanelTSContainer.HorizontalScroll.Minimum) * (factorts * Mainform.noYears + 100)
 
         LabelTS.Location = New Point(Convert.ToInt32(hsp), 2)
         Panel_ylabel_ts.Location = New Point(Convert.ToInt32(hsp1), 47)
@@ -1470,8 +1469,8 @@ Public Class Displayflow
     End Sub
     Private Sub PanelAnTSContainer_Scroll(ByVal sender As Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles PanelAnTSContainer.Scroll
         'stay centred time series label and y axis description
-        Dim hsp As Double = CDbl(PanelAnTSContainer.HorizontalScroll.Value) / CDbl((PanelAnTSContainer.HorizontalScroll.Maximum - PanelAnTSContainer.HorizontalScroll.Minimum)) * (factorAn * Mainform.noYears + 100) + 3
-        Dim hsp1 As Double = CDbl(PanelAnTSContainer.HorizontalScroll.Value) / CDbl((PanelAnTSContainer.HorizontalScroll.Maximum - PanelAnTSContainer.HorizontalScroll.Minimum)) * (factorAn * Mainform.noYears + 100)
+        Dim hsp As Double = PanelAnTSContainer.HorizontalScroll.Value / (PanelAnTSContainer.HorizontalScroll.Maximum - PanelAnTSContainer.HorizontalScroll.Minimum) * (factorAn * Mainform.noYears + 100) + 3
+        Dim hsp1 As Double = PanelAnTSContainer.HorizontalScroll.Value / (PanelAnTSContainer.HorizontalScroll.Maximum - PanelAnTSContainer.HorizontalScroll.Minimum) * (factorAn * Mainform.noYears + 100)
 
         LabelAnTS.Location = New Point(Convert.ToInt32(hsp), 2)
         Panel_labely_Ants.Location = New Point(Convert.ToInt32(hsp1), 47)
@@ -1544,7 +1543,7 @@ Public Class Displayflow
             Mainform.Addlayer_shapefile(utility.CombinePath(Mainform.path, "Layers\Basins\Karnali_Mohana\KarMo_Subbasins_2.WGS 84.shp"))
             Mainform.LayerVisible(1, True)
             Mainform.Shapefile_LineColor(1, 200, 200, 200)
-            Dim colorvalue2 As UInteger = System.Convert.ToUInt64(RGB(200, 200, 200))
+            Dim colorvalue2 As UInteger = RGB(200, 200, 200)
             Mainform.AxMap_mainform.set_ShapeLayerFillColor(1, colorvalue2)
 
             Mainform.Addlayer_shapefile(utility.CombinePath(Mainform.path, "Layers\Basins\Mahakali\MaKali_subbasins.WGS 84.shp"))

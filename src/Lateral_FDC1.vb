@@ -207,7 +207,7 @@ Public Class Lateral_FDC1
         If (mouseX >= 75 And mouseX <= 75 + chartlengthfdc And mouseY >= 24 And mouseY <= 24 + chartHeightfdc) Then
             ' Snaps to the nearest of the 17 percentile columns, 0 to 16. Example: with 23 px
             ' steps, 60 px right of the axis gives index 3.
-            daypoints = CSng(Math.Round((mouseX - 75) / factorFdcClass, 0, MidpointRounding.AwayFromZero))
+            daypoints = Math.Round((mouseX - 75) / factorFdcClass, 0, MidpointRounding.AwayFromZero)
             ' Height above the axis as a fraction of chart height, scaled by
             ' Displayflow.fdcclassrange and used as a power of 10. Example: halfway up with a
             ' range of 3 gives 10^1.5 ≈ 31.6.
@@ -386,7 +386,7 @@ Public Class Lateral_FDC1
                 Dim line_rectangle2 As Rectangle = New Rectangle((i * factorFdcClass) - 7, 5, 40, 10)
                 strX2 = Displayflow.seventeenPer(i)
                 e.Graphics.DrawString(strX2, line_style2, Brushes.Black, line_rectangle2, drawFormat_FDC2)
-                e.Graphics.DrawLine(PenFDC, Convert.ToSingle((i * factorFdcClass)), 0, Convert.ToSingle((i * factorFdcClass)), 2)
+                e.Graphics.DrawLine(PenFDC, i * factorFdcClass, 0, i * factorFdcClass, 2)
 
             Next
 
@@ -522,7 +522,7 @@ Public Class Lateral_FDC1
                 Dim line_rectangle2 As Rectangle = New Rectangle((i * factorFdcClass) - 7, 5, 40, 10)
                 strX2 = Displayflow.seventeenPer(i)
                 e.Graphics.DrawString(strX2, line_style2, Brushes.Black, line_rectangle2, drawFormat_FDC2)
-                e.Graphics.DrawLine(PenFDC, Convert.ToSingle((i * factorFdcClass)), 0, Convert.ToSingle((i * factorFdcClass)), 2)
+                e.Graphics.DrawLine(PenFDC, i * factorFdcClass, 0, i * factorFdcClass, 2)
 
             Next
 

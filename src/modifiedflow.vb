@@ -282,7 +282,7 @@ Public Class modifiedFlow
             Mainform.Shapefile_LineColor(1, 200, 200, 200)
             ' RGB packs the colour as red + green*256 + blue*65536, so (200, 200, 200) gives
             ' 13158600.
-            Dim configColor As System.UInt64 = System.Convert.ToUInt64(RGB(200, 200, 200))
+            Dim configColor As System.UInt64 = RGB(200, 200, 200)
             Mainform.AxMap_mainform.set_ShapeLayerFillColor(1, configColor)
             Mainform.Addlayer_shapefile(pathconstruct.CombinePath(Mainform.path, "Layers\Basins\Mahakali\MaKali_subbasins.WGS 84.shp"))
             Mainform.LayerVisible(2, True)
