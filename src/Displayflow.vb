@@ -805,7 +805,6 @@ Public Class Displayflow
     Public Sub yTextLabels(ByVal maxValue As Single, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim font_yLabels As New Font("tahoma", 7, FontStyle.Regular)
         Dim i As Integer
-        Dim yLabels As String
         Dim ylabelvalue As Single
 
         Dim format_yLabels As New StringFormat
@@ -826,8 +825,7 @@ Public Class Displayflow
             Else
                 y_labels = ylabelvalue.ToString("f0")
             End If
-            yLabels = y_labels
-            e.Graphics.DrawString(yLabels, font_yLabels, Brushes.Black, rectan_Ylabels, format_yLabels)
+            e.Graphics.DrawString(y_labels, font_yLabels, Brushes.Black, rectan_Ylabels, format_yLabels)
             e.Graphics.DrawLine(gray_pen, -2, -noPixels * i, 0, -noPixels * i)
         Next
     End Sub
@@ -1248,7 +1246,6 @@ Public Class Displayflow
                 e.Graphics.DrawCurve(pengreen, FDCchartvalues, 0)
 
                 Dim font_yLabelsfdc As New Font("tahoma", 7, FontStyle.Regular)
-                Dim ylabels_fdc As String
                 Dim ValueAt_Y_fdc As Single
                 Dim format_yLabelsfdc As New StringFormat
                 Dim gray_penfdc As New Pen(Color.Gray, 0.5)
@@ -1270,9 +1267,7 @@ Public Class Displayflow
                     Else
                         ySimpleValue = ValueAt_Y_fdc.ToString("f0")
                     End If
-                    ylabels_fdc = ySimpleValue
-
-                    e.Graphics.DrawString(ylabels_fdc, font_yLabelsfdc, Brushes.Black, rectan_Ylabelsfdc, format_yLabelsfdc)
+                    e.Graphics.DrawString(ySimpleValue, font_yLabelsfdc, Brushes.Black, rectan_Ylabelsfdc, format_yLabelsfdc)
 
                     e.Graphics.DrawLine(gray_penfdc, -2, -noPixels * i, 0, -noPixels * i)
                 Next

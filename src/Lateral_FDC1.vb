@@ -357,7 +357,6 @@ Public Class Lateral_FDC1
                 ' Example: min −1, range 3 and 3 intervals give 0.1, 1, 10 and 100.
                 find_FDCY = 10 ^ (Displayflow.chartRange_FDC / Displayflow.noIntervals_fdc * i + Displayflow.chartMin_fdc)
                 Dim strXfdc As String
-                Dim strX As String
 
 
                 ' Two decimals only when chartMax_fdc is below 1. Both other branches give whole
@@ -370,8 +369,7 @@ Public Class Lateral_FDC1
                     strXfdc = find_FDCY.ToString("f0")
                 End If
 
-                strX = strXfdc
-                e.Graphics.DrawString(strX, fontFDC, Brushes.Black, line_rectanglefdc1, Txt_formatFDC)
+                e.Graphics.DrawString(strXfdc, fontFDC, Brushes.Black, line_rectanglefdc1, Txt_formatFDC)
                 e.Graphics.DrawLine(PenFDC, -2, (-yfactor * i), 0.0F, (-yfactor * i))
 
             Next
@@ -495,7 +493,6 @@ Public Class Lateral_FDC1
                 Dim line_rectanglefdc1 As Rectangle = New Rectangle(-55, (-i * yfactor) - 3, 45, 10)
                 find_FDCY = 10 ^ (Displayflow.chartRange_FDC / Displayflow.noIntervals_fdc * i + Displayflow.chartMin_fdc)
                 Dim strXfdc As String
-                Dim strX As String
 
 
                 If Displayflow.chartMax_fdc < 1 Then
@@ -506,8 +503,7 @@ Public Class Lateral_FDC1
                     strXfdc = find_FDCY.ToString("f0")
                 End If
 
-                strX = strXfdc
-                e.Graphics.DrawString(strX, fontFDC, Brushes.Black, line_rectanglefdc1, Txt_formatFDC)
+                e.Graphics.DrawString(strXfdc, fontFDC, Brushes.Black, line_rectanglefdc1, Txt_formatFDC)
                 e.Graphics.DrawLine(PenFDC, -2, (-yfactor * i), 0.0F, (-yfactor * i))
 
             Next

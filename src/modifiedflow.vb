@@ -110,8 +110,7 @@ Public Class modifiedFlow
         Dim refevents As New PointPairList
         Dim envevents As New PointPairList
 
-        Dim index As Double
-        Dim flow, eflow, indexe As Double
+        Dim flow, eflow As Double
         Dim xtick() As String
 
         For count As Integer = 0 To Mainform.noMonths - 1
@@ -121,14 +120,12 @@ Public Class modifiedFlow
             If flow < 0 Then
                 flow = 0
             End If
-            index = count
             eflow = Lateral_FDC1.modifiedArranged(count)
             If eflow < 0 Then
                 eflow = 0
             End If
-            indexe = count
-            refevents.Add(index, flow)
-            envevents.Add(indexe, eflow)
+            refevents.Add(count, flow)
+            envevents.Add(count, eflow)
         Next
 
         myPanemo.AddCurve("Natural Reference Flow", refevents, Drawing.Color.Teal, ZedGraph.SymbolType.None)
@@ -184,19 +181,16 @@ Public Class modifiedFlow
         Dim count As Integer
         Dim ModifiedD(Mainform.noMonths - 1) As String
         StartDate = Mainform.month(0).Substring(4, 2) & "/" & Mainform.month(0).Substring(0, 4)
-        Dim EnvStartDate As String
         For count = 0 To Mainform.noMonths - 1
             ' Only the environmental column goes through numberFormat. The reference column uses
             ' PrintLine's default number text.
             ModifiedD(count) = numberFormat(Lateral_FDC1.modifiedArranged(count))
         Next
-        EnvStartDate = StartDate
-
         ' OpenMode.Output truncates an existing file, which is why the save dialog asks before
         ' overwriting.
         FileOpen(1, filename, OpenMode.Output)
         PrintLine(1, "Ref flow", TAB(), "Env flow")
-        PrintLine(1, EnvStartDate, TAB(), EnvStartDate)
+        PrintLine(1, StartDate, TAB(), StartDate)
         For count = 0 To Mainform.noMonths - 1
             PrintLine(1, Mainform.DischargeSingle(count), TAB(), ModifiedD(count))
         Next
