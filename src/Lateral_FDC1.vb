@@ -553,28 +553,28 @@ Public Class Lateral_FDC1
             SeventeenDis_B(i + 15) = Seventeen_B(i)
         Next
 
-        For i As Integer = 0 + 0 To 13
+        For i As Integer = 0 To 13
             SeventeenDis_C(i) = Displayflow.seventeenDis(i + 3)
         Next
-        For i As Integer = 0 + 0 To 2
+        For i As Integer = 0 To 2
             SeventeenDis_C(i + 14) = Seventeen_C(i)
         Next
 
-        For i As Integer = 0 + 0 To 12
+        For i As Integer = 0 To 12
             SeventeenDis_D(i) = Displayflow.seventeenDis(i + 4)
         Next
-        For i As Integer = 0 + 0 To 3
+        For i As Integer = 0 To 3
             SeventeenDis_D(i + 13) = Seventeen_D(i)
         Next
 
-        For i As Integer = 0 + 0 To 11
+        For i As Integer = 0 To 11
             SeventeenDis_E(i) = Displayflow.seventeenDis(i + 5)
         Next
-        For i As Integer = 0 + 0 To 4
+        For i As Integer = 0 To 4
             SeventeenDis_E(i + 12) = Seventeen_E(i)
         Next
 
-        For i As Integer = 0 + 0 To 10
+        For i As Integer = 0 To 10
             SeventeenDis_F(i) = Displayflow.seventeenDis(i + 6)
         Next
         For i As Integer = 0 To 5

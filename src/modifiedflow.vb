@@ -81,10 +81,10 @@ Public Class modifiedFlow
         myPanemo.YAxis.MinorTic.PenWidth = 0.3
 
         myPanemo.YAxis.Scale.Min = 0
-        ' The Y range is fixed at 0 to displayflow.TSRange, not fitted to the curves. PickScale
+        ' The Y range is fixed at 0 to Displayflow.TSRange, not fitted to the curves. PickScale
         ' then picks the tic steps for that range, and needs a Graphics to measure the label
         ' fonts.
-        myPanemo.YAxis.Scale.Max = displayflow.TSRange
+        myPanemo.YAxis.Scale.Max = Displayflow.TSRange
         Dim mygraphic As System.Drawing.Graphics
         mygraphic = Me.ZedGraph_modifiedFlow.CreateGraphics
         myPanemo.YAxis.Scale.PickScale(myPanemo, mygraphic, 0.75)
@@ -260,7 +260,7 @@ Public Class modifiedFlow
         ' Lateral_FDC1 has to be closed afterwards or it would stay on screen.
         Me.Close()
         Lateral_FDC1.Close()
-        displayflow.Close()
+        Displayflow.Close()
         Mainform.Show()
         Dim pathconstruct As New Utilities
         ' When dboption is 1, the current map is kept as it is. Otherwise the four basin and river
