@@ -1001,15 +1001,15 @@ Public Class Displayflow
     End Sub
 
     ''' <summary>
-    ''' monthlymaxValue is filled from minYear and drawn in crimson, matching the crimson swatch
-    ''' beside "Driest Year". monthlyminValue is filled from maxYear and drawn in teal beside
+    ''' monthlyminValue is filled from minYear and drawn in crimson, matching the crimson swatch
+    ''' beside "Driest Year". monthlymaxValue is filled from maxYear and drawn in teal beside
     ''' "Wettest Year". Points sit at +7.5, the centre of each 16-pixel month bar.
     ''' </summary>
     Private Sub PanelSeasonal_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PanelSeasonal.Paint
         e.Graphics.Clear(PanelSeasonal.BackColor)
         Dim monthlychartvalues(11) As PointF
         Dim monthlyAvgindex(11) As Integer
-        Dim monthlymaxValue(11), monthlyminValue(11) As PointF
+        Dim monthlyminValue(11), monthlymaxValue(11) As PointF
         Dim i As Integer
 
         If (nodatacountannual = Mainform.noYears Or MaxAn = Nothing Or maxYearMax = Nothing) Then
@@ -1043,12 +1043,12 @@ Public Class Displayflow
             For i = 0 To 11
                 monthlyAvgindex(i) = i
 
-                monthlymaxValue(i).X = monthlyAvgindex(i) * 16 + 7.5
-                monthlymaxValue(i).Y = minYear(i) * (-107 / chartRange)
                 monthlyminValue(i).X = monthlyAvgindex(i) * 16 + 7.5
-                monthlyminValue(i).Y = maxYear(i) * (-107 / chartRange)
-                If monthlyminValue(i).Y < -107 Then
-                    monthlyminValue(i).Y = -107
+                monthlyminValue(i).Y = minYear(i) * (-107 / chartRange)
+                monthlymaxValue(i).X = monthlyAvgindex(i) * 16 + 7.5
+                monthlymaxValue(i).Y = maxYear(i) * (-107 / chartRange)
+                If monthlymaxValue(i).Y < -107 Then
+                    monthlymaxValue(i).Y = -107
                 End If
                 monthlychartvalues(i).X = monthlyAvgindex(i) * 16
                 monthlychartvalues(i).Y = monthlyAvgDis(i) * (-107 / chartRange)
@@ -1070,8 +1070,8 @@ Public Class Displayflow
                 e.Graphics.FillRectangle(brush_bar, monthlychartvalues(j).X, monthlychartvalues(j).Y, 16, -monthlychartvalues(j).Y)
                 e.Graphics.DrawRectangle(bgpen, monthlychartvalues(j).X, monthlychartvalues(j).Y, 16, -monthlychartvalues(j).Y)
             Next
-            e.Graphics.DrawCurve(pen_pointer_minmax, monthlymaxValue, 0)
-            e.Graphics.DrawCurve(pen_pointer, monthlyminValue, 0)
+            e.Graphics.DrawCurve(pen_pointer_minmax, monthlyminValue, 0)
+            e.Graphics.DrawCurve(pen_pointer, monthlymaxValue, 0)
 
             Draw_axis(0, 0, 192, 192, 0, -107, 0, -107, e)
             yTextLabels(maxYearMax, e)
