@@ -7,16 +7,6 @@ Public Class JobTests
         Return line.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    ''' <summary>Loads a flow file as data option 2 and opens the class screen.</summary>
-    Private Shared Function ClassScreen(ByVal flowFile As String) As Global.NepEflowCalculator.Lateral_FDC1
-        Forms.Mainform.Show()
-        Forms.Mainform.dboption = 2
-        Forms.Mainform.Import_Data(flowFile)
-        PaintNow(Forms.Displayflow)
-        Forms.Displayflow.CalculateEFRToolStripMenuItem.PerformClick()
-        Return Forms.Lateral_FDC1
-    End Function
-
     <Fact>
     Public Sub Start_LoadsTheFourLayersWithTheMapToolsOff()
         OnUiThread(Sub()

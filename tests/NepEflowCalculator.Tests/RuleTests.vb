@@ -26,10 +26,9 @@ Public Class RuleTests
                        Assert.False(flow.CalculateEFRToolStripMenuItem.Enabled)
 
                        ' The last month missing: the environmental series keeps -9.9 there too.
-                       Forms.Mainform.Import_Data(FlowFile("01/2000", Months(10, -1).Concat(Months(20, 11))))
-                       Forms.Displayflow.CalculateEFRToolStripMenuItem.PerformClick()
-                       Forms.Lateral_FDC1.Modified_Ts(4)
-                       Assert.Equal(-9.9F, Forms.Lateral_FDC1.modifiedArranged(23))
+                       Dim classes = ClassScreen(FlowFile("01/2000", Months(10, -1).Concat(Months(20, 11))))
+                       classes.Modified_Ts(4)
+                       Assert.Equal(-9.9F, classes.modifiedArranged(23))
                    End Sub)
     End Sub
 
@@ -122,9 +121,7 @@ Public Class RuleTests
     <Fact>
     Public Sub ClassScreen_WithoutAChosenClass_DisplayTimeSeriesAndSaveSelectionWarn()
         OnUiThread(Sub()
-                       Forms.Mainform.Import_Data(RankedFlowFile())
-                       Forms.Displayflow.CalculateEFRToolStripMenuItem.PerformClick()
-                       Dim classes = Forms.Lateral_FDC1
+                       Dim classes = ClassScreen(RankedFlowFile())
                        Dim titles = AnsweringDialogs(Sub()
                                                          classes.DisplayTSToolStripMenuItem.PerformClick()
                                                          classes.SaveSelectionToolStripMenuItem.PerformClick()

@@ -118,6 +118,16 @@ Friend Module TestSupport
     ''' <summary>log10 MCM of RankedFlowFile at the 17 percentages, worked out by hand.</summary>
     Friend ReadOnly RankedSeventeen() As Double = {3.99875, 3.9875, 3.875, 3.375, 2.958333, 2.75, 2.541667, 2.333333, 2.125, 1.916667, 1.708333, 1.5, 1.291667, 0.875, 0.375, 0.2625, 0.25125}
 
+    ''' <summary>Loads a flow file as data option 2 and opens the class screen.</summary>
+    Friend Function ClassScreen(ByVal flowFile As String) As Global.NepEflowCalculator.Lateral_FDC1
+        Forms.Mainform.Show()
+        Forms.Mainform.dboption = 2
+        Forms.Mainform.Import_Data(flowFile)
+        PaintNow(Forms.Displayflow)
+        Forms.Displayflow.CalculateEFRToolStripMenuItem.PerformClick()
+        Return Forms.Lateral_FDC1
+    End Function
+
     Friend Function SampleFile(ByVal name As String) As String
         Return Forms.Mainform.path & "GangaDat\" & name
     End Function
